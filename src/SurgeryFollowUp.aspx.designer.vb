@@ -64,7 +64,7 @@ Public Class theatre_surgeryfollowup_aspx
     <DebuggerNonUserCode()>
     Private Sub __BuildControl__control5(ByVal __ctrl As Control)
         Dim parser As IParserAccessor = __ctrl
-        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(0, 705, True))
+        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(0, 325, True))
     End Sub
 
     <DebuggerNonUserCode()>
@@ -370,7 +370,7 @@ Public Class theatre_surgeryfollowup_aspx
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    <div id=""divSurgeryList"" class=""LGBorder UpperContentDiv"">" & vbCrLf & "                        "))
         surgeryList = __BuildControlrptSurgeryListView()
         parser.AddParsedSubObject(surgeryList)
-        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(705, 258, True))
+        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(325, 221, True))
         surName = __BuildControlspnSurName()
         parser.AddParsedSubObject(surName)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                            </span>" & vbCrLf & vbCrLf & "                            <span id=""spnRightHead"" class=""RightHead"">Surgery Date: " & vbCrLf & "                                "))
@@ -379,16 +379,16 @@ Public Class theatre_surgeryfollowup_aspx
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                            </span>" & vbCrLf & "                        </div>" & vbCrLf & vbCrLf & "                        "))
         followupTblContainer = __BuildControldivFollowupTblContainer()
         parser.AddParsedSubObject(followupTblContainer)
-        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(963, 464, True))
+        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(546, 142, True))
         organCategory = __BuildControltxtOrganCategory()
         parser.AddParsedSubObject(organCategory)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
         organCatCode = __BuildControlhdnOrganCatCode()
         parser.AddParsedSubObject(organCatCode)
-        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(1427, 327, True))
+        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(688, 72, True))
         controlContainer = __BuildControldivControlContainer()
         parser.AddParsedSubObject(controlContainer)
-        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(1754, 666, True))
+        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(760, 313, True))
         showFollowup = __BuildControlbtnShowFollowup()
         parser.AddParsedSubObject(showFollowup)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & vbCrLf & "                        "))
@@ -441,7 +441,7 @@ Public Class theatre_surgeryfollowup_aspx
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & vbCrLf & "        <div id=""DivSummary"" class=""LGBorder SummaryInfo"">" & vbCrLf & "            "))
         progress = __BuildControlUpdateProgress1()
         parser.AddParsedSubObject(progress)
-        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(2420, 282, True))
+        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(1073, 58, True))
         panel = __BuildControl__control3()
         parser.AddParsedSubObject(panel)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "        </div>" & vbCrLf & "    "))
@@ -458,13 +458,13 @@ Public Class theatre_surgeryfollowup_aspx
     End Sub
 
     Private Sub __Render__control1(ByVal __w As HtmlTextWriter, ByVal parameterContainer As Control)
-        Me.WriteUTF8ResourceString(__w, 2702, 4933, True)
+        Me.WriteUTF8ResourceString(__w, 1131, 1599, True)
         __w.Write(HttpUtility.JavaScriptStringEncode(Request("DoCode")))
-        Me.WriteUTF8ResourceString(__w, 7635, 4344, True)
+        Me.WriteUTF8ResourceString(__w, 2730, 1535, True)
         __w.Write(HttpUtility.JavaScriptStringEncode(Request("DoCode")))
         __w.Write("';" & vbCrLf & "                SelData.srSlno = $('#hdnSelectedSrSlNo').val();" & vbCrLf & "                SelData.ptNo = '")
         __w.Write(HttpUtility.JavaScriptStringEncode(Request("Pt_No")))
-        Me.WriteUTF8ResourceString(__w, 11979, 14605, True)
+        Me.WriteUTF8ResourceString(__w, 4265, 2918, True)
         parameterContainer.Controls(0).RenderControl(__w)
         __w.Write(vbCrLf & "</body>" & vbCrLf & "</html>" & vbCrLf)
     End Sub
