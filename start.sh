@@ -1,12 +1,12 @@
 #!/usr/bin/env bash
-# Starts the site (nginx on 127.0.0.1:$PORT in front of mono-fastcgi-server4) on $SITE, making its SQLite database
+# Builds and starts the site (nginx on 127.0.0.1:$PORT in front of mono-fastcgi-server4) on $SITE, making its SQLite database
 # from site/App_Data/schema.sql when it is missing. ./stop.sh (with the same RUN) stops it.
 set -eu
 cd "$(dirname "$0")"
 PORT=${PORT:-8080}
 SITE=$(realpath "${SITE:-site}")
 RUN=$(realpath -m "${RUN:-run}")
-[ -f "$SITE/bin/App.dll" ] || dotnet build src/App.vbproj
+dotnet build src/App.vbproj -nologo -v q
 [ -f "$SITE/App_Data/Theatre.db" ] || sqlite3 "$SITE/App_Data/Theatre.db" < site/App_Data/schema.sql
 mkdir -p "$RUN"
 rm -f "$RUN/fastcgi.sock"
