@@ -115,8 +115,8 @@ Public Class theatre_surgeryfollowup_aspx
         Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
         Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
         target.SetDataBoundString(0, Convert.ToString(New GenFunction().GetDateString(CDate(container.DataItem("SRD_DATE")), "dd/MM/yyyy"), CultureInfo.CurrentCulture))
-        target.SetDataBoundString(1, Convert.ToString(container.DataItem("SRC_DESC"), CultureInfo.CurrentCulture))
-        target.SetDataBoundString(2, Convert.ToString(container.DataItem("SRC_DESC"), CultureInfo.CurrentCulture))
+        target.SetDataBoundString(1, HttpUtility.HtmlEncode(Convert.ToString(container.DataItem("SRC_DESC"), CultureInfo.CurrentCulture)))
+        target.SetDataBoundString(2, HttpUtility.HtmlEncode(Convert.ToString(container.DataItem("SRC_DESC"), CultureInfo.CurrentCulture)))
     End Sub
 
     <DebuggerNonUserCode()>
@@ -150,9 +150,9 @@ Public Class theatre_surgeryfollowup_aspx
     Public Sub __DataBind__control11(ByVal sender As Object, ByVal e As EventArgs)
         Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
         Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
-        target.SetDataBoundString(0, Convert.ToString(container.DataItem("DOC_NAME"), CultureInfo.CurrentCulture))
-        target.SetDataBoundString(1, Convert.ToString(container.DataItem("ICC_DESC"), CultureInfo.CurrentCulture))
-        target.SetDataBoundString(2, Convert.ToString(container.DataItem("ICC_DESC"), CultureInfo.CurrentCulture))
+        target.SetDataBoundString(0, HttpUtility.HtmlEncode(Convert.ToString(container.DataItem("DOC_NAME"), CultureInfo.CurrentCulture)))
+        target.SetDataBoundString(1, HttpUtility.HtmlEncode(Convert.ToString(container.DataItem("ICC_DESC"), CultureInfo.CurrentCulture)))
+        target.SetDataBoundString(2, HttpUtility.HtmlEncode(Convert.ToString(container.DataItem("ICC_DESC"), CultureInfo.CurrentCulture)))
     End Sub
 
     <DebuggerNonUserCode()>

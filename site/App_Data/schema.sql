@@ -11,7 +11,7 @@ CREATE TABLE SURGERY_FOLLOWUP_DTL (TF_UNID INTEGER NOT NULL REFERENCES SURGERY_F
 INSERT INTO SURGERY_REG VALUES
     (1, 'PT1001', '2026-03-14', 'Renal Transplant', 'Dr. Meera Nair', 'Chronic kidney disease, stage 5'),
     (2, 'PT1001', '2026-09-02', 'Liver Biopsy', 'Dr. Arun Kumar', 'Fibrosis of liver'),
-    (3, 'PT1002', '2026-06-21', 'Partial Hepatectomy', 'Dr. Arun Kumar', 'Neoplasm of liver');
+    (3, 'PT1002', '2026-06-21', 'Partial Hepatectomy (segments 5 & 6)', 'Dr. Arun Kumar', 'Neoplasm of liver, "HCC" <5 cm');
 INSERT INTO ORGAN_CATEGORY VALUES ('KID', 'Kidney Function'), ('LIV', 'Liver Function');
 INSERT INTO ORGAN_PARAMETER VALUES ('CREAT', 'KID', 'Serum Creatinine'), ('UREA', 'KID', 'Blood Urea'),
     ('BILI', 'LIV', 'Total Bilirubin'), ('ALT', 'LIV', 'ALT'), ('ALB', 'LIV', 'Albumin');
