@@ -430,7 +430,7 @@ Public Class theatre_surgeryfollowup_aspx
         Dim ctrl As HtmlForm = New HtmlForm()
         DailyVisitEntry = ctrl
         ctrl.ID = "DailyVisitEntry"
-        ctrl.Method = "get"
+        ctrl.Method = "post"
         Dim scriptManager As ScriptManager
         Dim progress As UpdateProgress
         Dim panel As UpdatePanel
