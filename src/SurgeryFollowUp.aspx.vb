@@ -89,7 +89,7 @@ Public Class Theatre_SurgeryFollowUp
                 Execute(con, "DELETE FROM SURGERY_FOLLOWUP_DTL WHERE TF_UNID = @p0", tfUnId)
             Else
                 tfUnId = Execute(con, "INSERT INTO SURGERY_FOLLOWUP (SR_SLNO, PT_NO, DOC_CODE, FUP_DATE, OC_CODE) VALUES (@p0, @p1, @p2, @p3, @p4); SELECT last_insert_rowid()",
-                    SelData("srSlno"), SelData("ptNo"), SelData("doCode"), Date.Today.ToString("yyyy-MM-dd"), SelData("ocCode"))
+                    SelData("srSlno"), SelData("ptNo"), SelData("doCode"), New GenFunction().GetDateString(Date.Today, "yyyy-MM-dd"), SelData("ocCode"))
             End If
             For Each value In values
                 Execute(con, "INSERT INTO SURGERY_FOLLOWUP_DTL (TF_UNID, OP_CODE, TFD_VALUE) VALUES (@p0, @p1, @p2)", tfUnId, value.Key, value.Value)
