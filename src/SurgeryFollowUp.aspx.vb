@@ -31,7 +31,6 @@ Public Class Theatre_SurgeryFollowUp
     End Sub
 
     Protected Sub btnShowFollowup_ServerClick(sender As Object, e As EventArgs) Handles btnShowFollowup.ServerClick
-        Dim dates As New GenFunction()
         Dim html As New StringBuilder("<table class=""ListTable""><thead><tr><th>#</th><th>Follow-up Date</th><th>Organ Category</th><th>Values</th></tr></thead><tbody>")
         Dim followUps = GetTable("SELECT F.TF_UNID, F.FUP_DATE, C.OC_DESC, group_concat(P.OP_DESC || ': ' || D.TFD_VALUE, ', ') AS VALS " &
             "FROM SURGERY_FOLLOWUP F JOIN ORGAN_CATEGORY C ON C.OC_CODE = F.OC_CODE " &
@@ -41,7 +40,7 @@ Public Class Theatre_SurgeryFollowUp
         spnSurDate.InnerText = hdnSelectedSurDate.Value
         For i = 0 To followUps.Rows.Count - 1
             Dim row = followUps.Rows(i)
-            Dim fupDate = dates.GetDateString(CDate(row("FUP_DATE")), "dd/MM/yyyy")
+            Dim fupDate = New GenFunction().GetDateString(CDate(row("FUP_DATE")), "dd/MM/yyyy")
             html.AppendFormat("<tr data-tfunid=""{0}"" data-fupdate=""{1}""><td>{2}</td><td>{1}</td><td>{3}</td><td>{4}</td></tr>",
                 row("TF_UNID"), fupDate, i + 1, HttpUtility.HtmlEncode(row("OC_DESC")), HttpUtility.HtmlEncode(row("VALS")))
         Next
