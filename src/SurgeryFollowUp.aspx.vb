@@ -81,7 +81,7 @@ Public Class Theatre_SurgeryFollowUp
             End If
             values(value.Key) = Math.Round(number, places, MidpointRounding.AwayFromZero)
         Next
-        Using con = Connect(), save = con.BeginTransaction()
+        Using con = Connect(), transaction = con.BeginTransaction()
             Dim tfUnId = SelData("tfUnId")
             If SelData("saveMode") = "Edit" Then
                 Execute(con, "UPDATE SURGERY_FOLLOWUP SET OC_CODE = @p0 WHERE TF_UNID = @p1", SelData("ocCode"), tfUnId)
@@ -93,7 +93,7 @@ Public Class Theatre_SurgeryFollowUp
             For Each value In values
                 Execute(con, "INSERT INTO SURGERY_FOLLOWUP_DTL (TF_UNID, OP_CODE, TFD_VALUE) VALUES (@p0, @p1, @p2)", tfUnId, value.Key, value.Value)
             Next
-            save.Commit()
+            transaction.Commit()
             Return New With {.TfUnId = tfUnId}
         End Using
     End Function
