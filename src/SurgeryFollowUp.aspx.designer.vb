@@ -114,7 +114,7 @@ Public Class theatre_surgeryfollowup_aspx
     Public Sub __DataBind__control9(ByVal sender As Object, ByVal e As EventArgs)
         Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
         Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
-        target.SetDataBoundString(0, Convert.ToString(New GenFunction().GetDateString(CDate(container.DataItem("SRD_DATE")), "dd/MM/yyyy"), CultureInfo.CurrentCulture))
+        target.SetDataBoundString(0, New GenFunction().GetDateString(CDate(container.DataItem("SRD_DATE")), "dd/MM/yyyy"))
         target.SetDataBoundString(1, HttpUtility.HtmlEncode(Convert.ToString(container.DataItem("SRC_DESC"), CultureInfo.CurrentCulture)))
         target.SetDataBoundString(2, HttpUtility.HtmlEncode(Convert.ToString(container.DataItem("SRC_DESC"), CultureInfo.CurrentCulture)))
     End Sub
